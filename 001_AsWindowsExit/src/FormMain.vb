@@ -101,9 +101,13 @@ Public Class FormMain
         ' DebugModeの場合だけサイズ変更が有効になる
         PictureBoxSizeChange.Enabled = DebugModeFlag
         ' Excel.dllのName確認
-        If Not System.Type.GetTypeFromProgID("Excel.Application") Is Nothing Then
-            ExcelInstallFlag = True
-        End If
+        ' Mono throws NotImplementedException here where Windows returns Nothing: Excel is not installed.
+        Try
+            If Not System.Type.GetTypeFromProgID("Excel.Application") Is Nothing Then
+                ExcelInstallFlag = True
+            End If
+        Catch ex As NotImplementedException
+        End Try
 
         AutoUpdateFlag = My.Settings("AutoUpdate")
         ' A Windows Forms Timer throws when Interval is set below 1, so UpdateInterval must be at

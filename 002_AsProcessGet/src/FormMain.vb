@@ -48,7 +48,7 @@ Public Class FormMain
         listViewItemSorter = New ListViewItemComparer()
 
         ' 列のデータを文字列ではなく整数として比較するように設定されていることを確認します。
-        listViewItemSorter.ColumnModes = New ListViewItemComparer.ComparerMode() {ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.Integer}
+        listViewItemSorter.ColumnModes = New ListViewItemComparer.ComparerMode() {ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.Integer, ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.String}
 
 
         ' A new comparer each refresh puts the sort back to column 0, ascending. Rows added after
@@ -171,6 +171,7 @@ Public Class FormMain
         Dim ModuleName As String = ThisFormName & "." & GetCurrentMethod().Name
 
         Initialize(ModuleName)
+        LogOut(ModuleName, ModuleName)
 
         Me.Text = DialogTitle
         ' These keys are built from the form name and must exist in the settings.

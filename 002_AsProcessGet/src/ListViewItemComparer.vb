@@ -110,8 +110,8 @@ Public Class ListViewItemComparer
 
             If _columnModes IsNot Nothing AndAlso _columnModes.Length > _column Then
 
-                ' The per-column mode overwrites _mode, so a column beyond the array reuses the
-                ' mode from the previous comparison.
+                ' The per-column mode overwrites _mode. A column beyond the array would reuse the
+                ' mode from the previous comparison, so FormMain gives every column an entry.
                 _mode = _columnModes(_column)
             End If
 

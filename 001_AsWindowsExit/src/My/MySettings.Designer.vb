@@ -991,5 +991,33 @@ Namespace My
                 Me("UpdateInterval") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property MinimumEqHidden() As Boolean
+            Get
+                Return CType(Me("MinimumEqHidden"),Boolean)
+            End Get
+            Set
+                Me("MinimumEqHidden") = value
+            End Set
+        End Property
     End Class
+End Namespace
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.AsWindowsExit.My.MySettings
+            Get
+                Return Global.AsWindowsExit.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
