@@ -728,6 +728,8 @@ Public Class FormMain
 
         Dim ThisMethodName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
 
+        FormMainUpdate(ThisMethodName)
+
     End Sub
 
     Private Sub ButtonClose_Click(sender As Object, e As EventArgs) Handles ButtonClose.Click

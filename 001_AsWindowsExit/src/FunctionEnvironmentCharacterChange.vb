@@ -74,7 +74,7 @@ Module FunctionEnvironmentCharacterChange
                              & "      CallModule = " & CallModule & vbNewLine _
                              & "OriginalPathName = " & OriginalPathName & vbNewLine _
                              & "   OptionMessage = " & OptionMessage & vbNewLine _
-                             & "       CallCount = " & CallCount.ToString() & CallCount + 1 & vbNewLine _
+                             & "       CallCount = " & CallCount.ToString() & vbNewLine _
                              & "      ErrorCount = " & ErrorCount.ToString() & vbNewLine _
                              & vbNewLine _
                              & "環境変数の展開に失敗しました。" & vbNewLine _
@@ -129,7 +129,7 @@ Module FunctionEnvironmentCharacterChange
                              & "      CallModule = " & CallModule & vbNewLine _
                              & "OriginalPathName = " & OriginalPathName & vbNewLine _
                              & "   OptionMessage = " & OptionMessage & vbNewLine _
-                             & "       CallCount = " & CallCount.ToString() & CallCount + 1 & vbNewLine _
+                             & "       CallCount = " & CallCount.ToString() & vbNewLine _
                              & "      ErrorCount = " & ErrorCount.ToString() & vbNewLine _
                              & vbNewLine _
                              & "環境変数の展開に失敗しました。" & vbNewLine _
@@ -182,7 +182,7 @@ Module FunctionEnvironmentCharacterChange
                              & "      CallModule = " & CallModule & vbNewLine _
                              & "OriginalPathName = " & OriginalPathName & vbNewLine _
                              & "   OptionMessage = " & OptionMessage & vbNewLine _
-                             & "       CallCount = " & CallCount.ToString() & CallCount + 1 & vbNewLine _
+                             & "       CallCount = " & CallCount.ToString() & vbNewLine _
                              & "      ErrorCount = " & ErrorCount.ToString() & vbNewLine _
                              & vbNewLine _
                              & "環境変数の展開に失敗しました。" & vbNewLine _

@@ -35,9 +35,9 @@ Module ModuleLogDumpOut
                 Dim ApnthsName As String = System.Windows.Forms.Application.ExecutablePath
                 Dim LogPathName As String = ""
                 Dim LogName As String = ""
-                ' Splits the executable path at its last backslash into folder and file name.
-                LogPathName = Left(ApnthsName, InStrRev(ApnthsName, "\", , vbBinaryCompare) - 1)
-                LogName = Right(ApnthsName, Len(ApnthsName) - InStrRev(ApnthsName, "\", , vbBinaryCompare))
+                ' Splits the executable path at its last directory separator into folder and file name.
+                LogPathName = Left(ApnthsName, InStrRev(ApnthsName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare) - 1)
+                LogName = Right(ApnthsName, Len(ApnthsName) - InStrRev(ApnthsName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare))
 
                 'LogList()に追加書き込み
                 sw2.Write("--------------  ----------------------------------------------------------------" + vbNewLine)

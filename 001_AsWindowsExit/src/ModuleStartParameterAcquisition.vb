@@ -7,8 +7,6 @@ Module ModuleStartParameterAcquisition
     Public Sub StartParameterAcquisition(ByVal CallModule As String)
         Dim ThisMethod As String = Reflection.MethodBase.GetCurrentMethod.Name
 
-        Dim CmdLine As String = ""
-
         Dim Parameters As String() = Environment.GetCommandLineArgs()
 
         Dim Index As Integer = 0
@@ -64,7 +62,7 @@ Module ModuleStartParameterAcquisition
                         End If
                 End Select
 
-                CmdLine = CmdLine & ParameterOne & " "
+                CommandLineArgumentAll = CommandLineArgumentAll & ParameterOne & " "
             End If
 
             Index = Index + 1
