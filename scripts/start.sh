@@ -15,5 +15,5 @@ mkdir -p "$HOME/Desktop"
 cd "$root/$folder/bin/Debug/net48"
 # A link named as the program is started lets Mono report the program's own process name.
 ln -sf "$name.exe" ".\\$name.exe"
-export PATH="$root/stubs:$PATH" LD_LIBRARY_PATH="$root/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}" MONO_IOMAP=all
+export LANG=ja_JP.UTF-8 PATH="$root/stubs:$PATH" LD_LIBRARY_PATH="$root/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}" MONO_IOMAP=all
 exec mono ".\\$name.exe" "$@"

@@ -10,11 +10,14 @@ Module Child
             Case "AsWindowsExit"
                 ' Away from 300, 300, so that /F shows.
                 AsWindowsExit.My.Settings.FormMain_Left = 50
+                AsWindowsExit.My.Settings.FormSetting_Top = 60
                 Dim Main As AsWindowsExit.FormMain = AsWindowsExit.My.Forms.FormMain
                 Main.Show()
                 Console.WriteLine("TITLE " & Main.Text)
                 Console.WriteLine("POSITION " & Main.Left & "," & Main.Top & " SETTING " & AsWindowsExit.My.Settings.FormSetting_Left & "," & AsWindowsExit.My.Settings.FormSetting_Top)
                 Console.WriteLine("TESTMODE " & Main.TextBoxTestMode.Visible)
+                AsWindowsExit.My.Forms.FormAdmin.Show()
+                Console.WriteLine("ADMIN " & AsWindowsExit.My.Forms.FormAdmin.TextBoxCommandLineArgument.Text)
             Case "AsWindowsExit.End"
                 AsWindowsExit.My.Forms.FormMain.Show()
                 AsWindowsExit.My.Forms.FormMain.ButtonSetting.PerformClick()

@@ -1,5 +1,6 @@
 ''' <summary>Each program's main form, started as the program starts it.</summary>
 Public Class StartTests
+    Inherits FormTests
 
     <Fact>
     Sub AsWindowsExitShowsItsTitleAndTheLastAction()
