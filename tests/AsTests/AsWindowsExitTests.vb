@@ -22,7 +22,7 @@ Public Class AsWindowsExitTests
     Function OpenSetting() As FormSetting
         Main.Show()
         Main.ButtonSetting.PerformClick()
-        Gui.Pump(300)
+        Gui.Pump(5000, Function() AsWindowsExit.My.Forms.FormSetting.ButtonExport.Enabled)
         Return AsWindowsExit.My.Forms.FormSetting
     End Function
 
@@ -60,7 +60,7 @@ Public Class AsWindowsExitTests
             Sleeper.Kill()
             Sleeper.WaitForExit()
         End Using
-        Gui.Pump(1000)
+        Gui.Pump(5000, Function() Main.ButtonOK.Enabled)
         Assert.True(Main.ButtonOK.Enabled)
         Assert.False(Main.TimerUpdate.Enabled)
         Assert.Equal(Color.Violet, Main.ButtonOK.BackColor)
@@ -93,6 +93,7 @@ Public Class AsWindowsExitTests
             Assert.True(AsWindowsExit.My.Settings.ProcessKillFlag0)
             Assert.False(Main.ButtonOK.Enabled)
             Sleeper.Kill()
+            Sleeper.WaitForExit()
         End Using
     End Sub
 
@@ -199,7 +200,7 @@ Public Class AsWindowsExitTests
         Assert.EndsWith("user.config", Gui.Boxes.Last())
         Setting.ButtonFolder.PerformClick()
         Setting.ButtonViewer.PerformClick()
-        Gui.Pump(1500)
+        Gui.Pump(5000, Function() File.Exists(StubLog) AndAlso File.ReadAllLines(StubLog).Length = 2)
         Dim Opened As String = File.ReadAllText(StubLog)
         Assert.Matches("EXPLORER.EXE /select,\S*user.config", Opened)
         Assert.Matches("NotePad.EXE \S*user.config", Opened)
@@ -230,7 +231,7 @@ Public Class AsWindowsExitTests
         Guide.ButtonReturn.PerformClick()
         Assert.False(Guide.Visible)
         Assert.True(Setting.Visible)
-        Gui.Pump(1500)
+        Gui.Pump(5000, Function() File.Exists(StubLog) AndAlso File.ReadAllLines(StubLog).Length = 2)
         Assert.Equal(2, Regex.Matches(File.ReadAllText(StubLog), "EXPLORER.EXE /select,.*AsTests.exe").Count)
     End Sub
 

@@ -31,9 +31,10 @@ Module Gui
         Next
     End Sub
 
-    Sub Pump(Milliseconds As Integer)
+    ''' <summary>Handles events until Done holds, for at most Milliseconds.</summary>
+    Sub Pump(Milliseconds As Integer, Optional Done As Func(Of Boolean) = Nothing)
         Dim Clock As Stopwatch = Stopwatch.StartNew()
-        Do While Clock.ElapsedMilliseconds < Milliseconds
+        Do While Clock.ElapsedMilliseconds < Milliseconds AndAlso Not (Done IsNot Nothing AndAlso Done())
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop

@@ -17,7 +17,7 @@ Public Class StartTests
     Sub AsProcessGetListsTheRunningProcesses()
         Dim Main As AsProcessGet.FormMain = AsProcessGet.My.Forms.FormMain
         Main.Show()
-        Gui.Pump(1500)
+        Gui.Pump(5000, Function() Main.ListView1.Items.Count > 0)
         Assert.Equal(AsProcessGet.ModuleInitialize.DialogTitle, Main.Text)
         Dim Ids As List(Of String) = Main.ListView1.Items.Cast(Of ListViewItem).Select(Function(Row) Row.SubItems(1).Text).ToList()
         Assert.Contains(Process.GetCurrentProcess().Id.ToString(), Ids)
