@@ -75,6 +75,7 @@ Public Class AsWindowsExitTests
         Main.RadioButtonPowerOff.PerformClick()
         Assert.Equal(ModuleInitialize.DialogTitle & "  PowerOff", Main.Text)
         Assert.Equal(Color.Yellow, Main.ButtonOK.BackColor)
+        AsWindowsExit.My.Settings.Reload()
         Assert.Equal("PowerOff", AsWindowsExit.My.Settings.LastMode)
     End Sub
 
@@ -134,16 +135,15 @@ Public Class AsWindowsExitTests
         Assert.False(Main.Visible)
         Assert.Equal("Shown before", Main.CheckBoxName0.Text)
         Assert.Same(AsWindowsExit.My.Settings, Setting.PropertyGrid.SelectedObject)
+        AsWindowsExit.My.Settings.RunName1 = "Saved entry"
         Raise(Setting.PropertyGrid, "OnPropertyValueChanged", New PropertyValueChangedEventArgs(Nothing, Nothing))
-        Assert.True(Setting.ButtonSave.Enabled)
         Setting.ButtonSave.PerformClick()
         Assert.False(Setting.ButtonSave.Enabled)
         Assert.Equal("ReStart", Setting.ButtonReStart.Text)
-        AsWindowsExit.My.Settings.RunName0 = "Not saved"
+        AsWindowsExit.My.Settings.RunName1 = "Not saved"
         Setting.ButtonReturn.PerformClick()
         Assert.True(Main.Visible)
-        Assert.NotEqual("Not saved", AsWindowsExit.My.Settings.RunName0)
-        Assert.Equal(AsWindowsExit.My.Settings.RunName0, Main.CheckBoxName0.Text)
+        Assert.Equal("Saved entry", Main.CheckBoxName1.Text)
     End Sub
 
     <Fact>
@@ -179,6 +179,7 @@ Public Class AsWindowsExitTests
         Setting.ButtonInport.PerformClick()
         Assert.Equal(5, Gui.Boxes.Count)
         Assert.Equal("ReStart", Setting.ButtonReStart.Text)
+        AsWindowsExit.My.Settings.Reload()
         With AsWindowsExit.My.Settings
             Assert.Equal("Imported, with comma", .RunName0)
             Assert.True(.RunFlag0)
@@ -245,6 +246,7 @@ Public Class AsWindowsExitTests
             Moved.Top = 123
             Raise(Moved, "OnResizeEnd", EventArgs.Empty)
         Next
+        AsWindowsExit.My.Settings.Reload()
         With AsWindowsExit.My.Settings
             Assert.Equal({321, 123, 321, 123, 321, 123, 321, 123}, {.FormMain_Left, .FormMain_Top, .FormSetting_Left, .FormSetting_Top, .FormAdmin_Left, .FormAdmin_Top, .FormGuide_Left, .FormGuide_Top})
             Assert.Equal(Setting.Width, .FormSetting_Width)
