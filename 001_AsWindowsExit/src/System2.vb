@@ -3,11 +3,11 @@ Option Strict On
 
 Imports System.Runtime.InteropServices
 
+''' <summary>
+''' ExitWindowsEx shuts down, reboots or powers off only when the calling process holds
+''' SeShutdownPrivilege enabled. AdjustToken enables it on this process's own token.
+''' </summary>
 Module System2
-    ''' <summary>
-    ''' ExitWindowsEx shuts down, reboots or powers off only when the calling process holds
-    ''' SeShutdownPrivilege enabled. AdjustToken enables it on this process's own token.
-    ''' </summary>
     Private Const TOKEN_ADJUST_PRIVILEGES As Integer = &H20
     Private Const TOKEN_QUERY As Integer = &H8
     Private Const SE_PRIVILEGE_ENABLED As Integer = &H2

@@ -10,6 +10,7 @@ Public Class AsWindowsExitTests
     Sub New()
         File.WriteAllText(Path.Combine(Folder, "run.sh"), "")
         Environment.SetEnvironmentVariable("AS_TEST_FOLDER", Folder)
+        Environment.SetEnvironmentVariable("STUB_LOG", Path.Combine(Folder, "stub.log"))
         AsWindowsExit.My.Settings.AutoUpdate = False
     End Sub
 
@@ -18,6 +19,13 @@ Public Class AsWindowsExitTests
             Return AsWindowsExit.My.Forms.FormMain
         End Get
     End Property
+
+    ''' <summary>What the stand-ins EXPLORER.EXE and NotePad.EXE were asked to open, once they have written Count lines.</summary>
+    Function StubsOpened(Count As Integer) As String
+        Dim StubLog As String = Path.Combine(Folder, "stub.log")
+        Gui.Pump(5000, Function() File.Exists(StubLog) AndAlso File.ReadAllLines(StubLog).Length = Count)
+        Return File.ReadAllText(StubLog)
+    End Function
 
     Function OpenSetting() As FormSetting
         Main.Show()
@@ -194,23 +202,18 @@ Public Class AsWindowsExitTests
 
     <Fact>
     Sub W6_UserConfigButtonsShowAndOpenTheFile()
-        Dim StubLog As String = Path.Combine(Folder, "stub.log")
-        Environment.SetEnvironmentVariable("STUB_LOG", StubLog)
         Dim Setting As FormSetting = OpenSetting()
         Setting.ButtonUserConfigFilePath.PerformClick()
         Assert.EndsWith("user.config", Gui.Boxes.Last())
         Setting.ButtonFolder.PerformClick()
         Setting.ButtonViewer.PerformClick()
-        Gui.Pump(5000, Function() File.Exists(StubLog) AndAlso File.ReadAllLines(StubLog).Length = 2)
-        Dim Opened As String = File.ReadAllText(StubLog)
+        Dim Opened As String = StubsOpened(2)
         Assert.Matches("EXPLORER.EXE /select,\S*user.config", Opened)
         Assert.Matches("NotePad.EXE \S*user.config", Opened)
     End Sub
 
     <Fact>
     Sub W7_AdminAndGuideScreens()
-        Dim StubLog As String = Path.Combine(Folder, "stub.log")
-        Environment.SetEnvironmentVariable("STUB_LOG", StubLog)
         Dim Setting As FormSetting = OpenSetting()
         Dim Admin As FormAdmin = AsWindowsExit.My.Forms.FormAdmin
         Admin.Show()
@@ -232,8 +235,7 @@ Public Class AsWindowsExitTests
         Guide.ButtonReturn.PerformClick()
         Assert.False(Guide.Visible)
         Assert.True(Setting.Visible)
-        Gui.Pump(5000, Function() File.Exists(StubLog) AndAlso File.ReadAllLines(StubLog).Length = 2)
-        Assert.Equal(2, Regex.Matches(File.ReadAllText(StubLog), "EXPLORER.EXE /select,.*AsTests.exe").Count)
+        Assert.Equal(2, Regex.Matches(StubsOpened(2), "EXPLORER.EXE /select,.*AsTests.exe").Count)
     End Sub
 
     <Fact>
