@@ -11,9 +11,6 @@ case $name in
     *) echo "start.sh: no program $name" >&2; exit 2 ;;
 esac
 "$root/scripts/build.sh" >/dev/null
-mkdir -p "$HOME/Desktop"
 cd "$root/$folder/bin/Debug/net48"
-# A link named as the program is started lets Mono report the program's own process name.
-ln -sf "$name.exe" ".\\$name.exe"
-export LANG=ja_JP.UTF-8 PATH="$root/stubs:$PATH" LD_LIBRARY_PATH="$root/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}" MONO_IOMAP=all
+. "$root/scripts/env.sh" "$name"
 exec mono ".\\$name.exe" "$@"
