@@ -216,7 +216,7 @@ Public Class FormMain
                     ' The log numbers entries from 1 while the settings keys count from 0, so
                     ' "Start_1" is RunFile0.
                     LogDumpOut(ThisMethodName, "Start_" & (i + 1).ToString & " " & CheckBoxNameArray(i).Text)
-                    StartDateTime = Now
+                    StartDateTime = Format(Now, "yyyy/MM/dd HH:mm:ss")
                     ' Disabling the entry marks it as done, and disabled entries are skipped by
                     ' the test above. FormMainUpdate enables every entry again.
                     CheckBoxNameArray(i).Enabled = False
@@ -312,7 +312,7 @@ Public Class FormMain
                         LogOut(ThisMethodName, "End   " & My.Settings.Item("RunFile" & Bangou))
                     End If
 
-                    StopDateTime = Now
+                    StopDateTime = Format(Now, "yyyy/MM/dd HH:mm:ss")
                     ElapsedTime2(ThisMethodName, StartDateTime, StopDateTime, False, True)
                     LogDumpOut(ThisMethodName, ".           Start " & StartDateTime)
                     LogDumpOut(ThisMethodName, ".           Stop  " & StopDateTime)
