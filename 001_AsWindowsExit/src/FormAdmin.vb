@@ -38,6 +38,7 @@ Public Class FormAdmin
             ' The cap becomes the primary screen's bounds, for example 1920x1080, replacing the
             ' designer's 1000x400.
             Me.MaximumSize = ScreenSize.Size
+            ScreenSize.Dispose()
         End If
 
         ' Or evaluates both tests. A saved Top of 0 also counts as abnormal and raises the prompt.

@@ -24,6 +24,7 @@ Public Class FormGuide
             ' at 1280x800.
             Dim buffer As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
             Me.MaximumSize = buffer.Size
+            buffer.Dispose()
         End If
 
         ' This offers a reset when the window sits at or left of WindowLimitX, or at or above the

@@ -7,8 +7,8 @@ Public Class FormMain
     Dim CheckBoxProcessArray() As CheckBox
     Dim LabelErrorArray() As Label
     ''' <summary>
-    ''' This is a class field, not a local. Every loop in this class uses it, including loops
-    ''' reached through DoEvents.
+    ''' This is a class field, not a local. Every loop in this class uses it, except those of
+    ''' ButtonOK_Click, whose DoEvents lets the other handlers run in the middle of its loops.
     ''' </summary>
     Dim i As Integer = 0
     Dim index As Integer = 0
@@ -139,6 +139,7 @@ Public Class FormMain
 
         Dim ThisMethodName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
         LogDumpOut(ThisMethodName, ThisMethodName)
+        Dim i As Integer = 0
 
         ' This is cleared for each run, so an earlier Abort does not cut the next countdown short.
         ButtonOkCancelFlag = False
@@ -187,7 +188,11 @@ Public Class FormMain
                         CheckBoxProcessArray(i).ForeColor = Color.Red
                         Me.Refresh()
                         Threading.Thread.Sleep(200)
-                        Proces.Kill()
+                        Try
+                            Proces.Kill()
+                        Catch ex As Exception
+                            LogErrorOut(ThisMethodName, ex.Message & vbCrLf & vbCrLf & "Kill_" & Bangou & "  " & CheckBoxProcessArray(i).Text)
+                        End Try
                         ProcessExistsFlag = True
                         CheckBoxProcessArray(i).ForeColor = Color.Blue
                         CheckBoxProcessArray(i).BackColor = Color.FromKnownColor(KnownColor.Control)
@@ -283,7 +288,11 @@ Public Class FormMain
                         ' WaitForExit blocks the UI thread until the program ends, so the entries
                         ' run strictly one after another and the window does not repaint
                         ' meanwhile.
-                        Process.Start(Chr(34) & Chr(34) & FuncEnvironmentCharacterChangen(ThisMethodName, My.Settings.Item("RunPath" & Bangou), "RunFile" & Bangou) & "\" & My.Settings.Item("RunFile" & Bangou) & Chr(34) & Chr(34) & "", Chr(34) & Chr(34) & My.Settings.Item("RunParameter" & Bangou) & Chr(34) & Chr(34)).WaitForExit()
+                        Try
+                            Process.Start(Chr(34) & Chr(34) & FuncEnvironmentCharacterChangen(ThisMethodName, My.Settings.Item("RunPath" & Bangou), "RunFile" & Bangou) & "\" & My.Settings.Item("RunFile" & Bangou) & Chr(34) & Chr(34) & "", Chr(34) & Chr(34) & My.Settings.Item("RunParameter" & Bangou) & Chr(34) & Chr(34))?.WaitForExit()
+                        Catch ex As Exception
+                            LogErrorOut(ThisMethodName, ex.Message & vbCrLf & vbCrLf & "RunFile = '" & My.Settings.Item("RunFile" & Bangou) & "'")
+                        End Try
                         LogOut(ThisMethodName, "End   " & My.Settings.Item("RunFile" & Bangou))
                     Else
                         LogOut(ThisMethodName, "Start " & My.Settings.Item("RunFile" & Bangou))
@@ -305,7 +314,7 @@ Public Class FormMain
                         Try
                             ' If the launch fails, the error is logged and the loop goes on with
                             ' the next entry.
-                            Process.Start(Chr(34) & Chr(34) & RunPath & "\" & RunFile & Chr(34) & Chr(34) & "", RunPara & "").WaitForExit()
+                            Process.Start(Chr(34) & Chr(34) & RunPath & "\" & RunFile & Chr(34) & Chr(34) & "", RunPara & "")?.WaitForExit()
                         Catch ex As Exception
                             LogErrorOut(ThisMethodName, ex.Message & vbCrLf & vbCrLf & "RunPath = '" & RunPath & "'" & vbCrLf & "RunFile = '" & RunFile & "'" & vbCrLf & "RunPara = '" & RunPara & "'")
                         End Try
@@ -398,6 +407,11 @@ Public Class FormMain
                     End If
 
                 Next WaitCount
+
+                ' Close or Abort during the countdown cancels the action itself as well.
+                If FormMainCloseFlag Or ExitCancelFlag Or ButtonOkCancelFlag Then
+                    Exit Sub
+                End If
 
                 ButtonClose.BackColor = Color.FromKnownColor(KnownColor.Control)
                 ButtonOK.Text = "OK"
@@ -630,7 +644,6 @@ Public Class FormMain
                 ' ProcessKill Enable
                 If InvalidNumber = i Then
                     Dim p() As Process = Process.GetProcessesByName(CheckBoxProcessArray(i).Text)
-                    InvalidFlag = False
                     For Each Proces As Process In p
                         ' A forbidden entry blocks only while its box is checked and at least one
                         ' process of that name is running.
@@ -720,6 +733,7 @@ Public Class FormMain
         If MaximizeBox Then
             Dim bmp As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
             Me.MaximumSize = bmp.Size
+            bmp.Dispose()
         End If
 
     End Sub

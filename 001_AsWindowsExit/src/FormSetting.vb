@@ -50,11 +50,15 @@ Public Class FormSetting
             Dim ScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
             Dim ScreenSize As New System.Drawing.Bitmap(ScreenWidth, ScreenHeight)
             Me.MaximumSize = ScreenSize.Size
+            ScreenSize.Dispose()
         End If
 
         If Me.Left <= WindowLimitX Or Me.Top <= 0 Then
-            Stop
-            Stop
+            ' Stop breaks only into an attached debugger; without one the dialog below is shown.
+            If Debugger.IsAttached Then
+                Stop
+                Stop
+            End If
             DialogMessage = "フォームの表示位置は次のとおりです。" & vbNewLine _
                              & vbNewLine _
                              & "    FoemSetting.Left,Top = " & Me.Left & "," & Me.Top & vbNewLine _
@@ -189,14 +193,14 @@ Public Class FormSetting
         Select Case Me.WindowState()
             Case = FormWindowState.Normal
                 ' Only a normal window's bounds are stored, so a minimized or maximized window
-                ' never overwrites the saved position. ResizeEnd also fires after a move. The Save
-                ' below persists every user setting held in memory, including grid edits not yet
-                ' saved.
+                ' never overwrites the saved position. ResizeEnd also fires after a move. Save
+                ' persists every user setting held in memory, so it waits while grid edits are
+                ' not yet saved: Save then keeps the bounds with them, and Return drops both.
                 My.Settings.Item(Me.Name & "_Left") = Me.Left
                 My.Settings.Item(Me.Name & "_Top") = Me.Top
                 My.Settings.Item(Me.Name & "_Width") = Me.Width
                 My.Settings.Item(Me.Name & "_Height") = Me.Height
-                My.Settings.Save()
+                If Not ButtonSave.Enabled Then My.Settings.Save()
         End Select
     End Sub
     Private Sub ButtonAdmin_Click(sender As Object, e As EventArgs) Handles ButtonAdmin.Click
@@ -245,12 +249,12 @@ Public Class FormSetting
         Dim RecordCount As Integer = 0                          '20180714
         Dim ExportCount As Integer = 0                          '20180714
 
-        '-------------------------------------------------------- ファイル定義    
-        Dim fileReader As New IO.StreamReader(SettingPathFileName, System.Text.Encoding.GetEncoding("UTF-8"))
-        Dim fileWriterE As New IO.StreamWriter(ExportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS")) '20180714
-        Dim fileWriterI As New IO.StreamWriter(InportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS")) '20180714
-
         Try
+            '-------------------------------------------------------- ファイル定義    
+            Dim fileReader As New IO.StreamReader(SettingPathFileName, System.Text.Encoding.GetEncoding("UTF-8"))
+            Dim fileWriterE As New IO.StreamWriter(ExportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS")) '20180714
+            Dim fileWriterI As New IO.StreamWriter(InportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS")) '20180714
+
             Do While fileReader.Peek() > -1
                 lineCurrent = fileReader.ReadLine()
                 RecordCount = RecordCount + 1
@@ -267,8 +271,8 @@ Public Class FormSetting
                     ' saved are exported too. A name in the file that My.Settings does not define
                     ' throws and ends the application through the Catch below.
                     SettingValue = My.Settings.Item(SettingName)
-                    ' The apostrophe is written into both files. Import does not strip it, so it
-                    ' becomes part of the string on re-import.
+                    ' The apostrophe is written into both files. Import strips it again from a
+                    ' value that starts with it and holds a double quote.
                     If (InStr(SettingValue, """") <> 0) Then
                         SettingValue = "'" & SettingValue
                     End If
@@ -407,6 +411,9 @@ Public Class FormSetting
                 ' the first comma splits, so a value may contain commas but a name may not.
                 SettingValue = Strings.Left(lineCurrent, InStr(lineCurrent, ",") - 1)
                 SettingName = Strings.Right(lineCurrent, Len(lineCurrent) - InStr(lineCurrent, ","))
+                If Strings.Left(SettingName, 1) = "'" And InStr(SettingName, """") <> 0 Then
+                    SettingName = Mid(SettingName, 2)
+                End If
             End If
 
             LabelInportData.Text = "InportData " & RecordCount.ToString & " '" & lineCurrent & "'"  '20190619
@@ -649,7 +656,7 @@ Public Class FormSetting
                 Me.Refresh()
             End If
         Loop
-        If SettingValueTryFlag Then                     '20190530  'アーカイブログ 0.22 に対応
+        If SettingErrorFlag Then                        '20190530  'アーカイブログ 0.22 に対応
             SettingErrorLog(ThisMethod, "****** End Of ErrorLogt ********************************")  '性能テスト対応
         End If
 

@@ -58,8 +58,8 @@ Module FunctionFolderResolution
 
         TargetPathShardName = TargetPathName
         ' For a network path, searching from 3 skips the leading "\\", so the head line is
-        ' "\\server".
-        If Left(TargetPathShardName, 2) = "\\" Then                                       ' ネットワークパスチェック
+        ' "\\server". A bare "\\server" is laid out as a drive root is, by the next test.
+        If Left(TargetPathShardName, 2) = "\\" And InStr(3, TargetPathShardName, "\") <> 0 Then ' ネットワークパスチェック
             FuncFolderResolution = HeadTitle + Left(TargetPathShardName, InStr(3, TargetPathShardName, "\") - 1) _
                                + vbNewLine
             TargetPathShardName = Right(TargetPathShardName, Len(TargetPathShardName) -

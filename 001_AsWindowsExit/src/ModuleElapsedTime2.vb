@@ -17,13 +17,13 @@ Module ModuleElapsedTime2
 
         ' "Now" matches in any letter case and means the current time.
         If UCase(DateTimeStart) = UCase("Now") Then
-            StartDateTime = Now
+            StartDateTime = Format(Now, "yyyy/MM/dd HH:mm:ss")
         Else
             StartDateTime = DateTimeStart
         End If
 
         If UCase(DateTimeStop) = UCase("Now") Then
-            StopDateTime = Now
+            StopDateTime = Format(Now, "yyyy/MM/dd HH:mm:ss")
         Else
             StopDateTime = DateTimeStop
         End If

@@ -28,32 +28,34 @@ Module ModuleLogErrorOut
 
         Try
             ' 追加書き込みモードでファイルを開く
-            Dim sw As New System.IO.StreamWriter(LogErrorOutPathName + "\" + LogErrorOutFileName _
-                                                  , True _
-                                                  , System.Text.Encoding.GetEncoding("Shift_JIS"))
+            Using sw As New System.IO.StreamWriter(LogErrorOutPathName + "\" + LogErrorOutFileName _
+                                                      , True _
+                                                      , System.Text.Encoding.GetEncoding("Shift_JIS"))
 
-            ' DialogTitle is written once per run as the file header.
-            If HeaderOutFlag = False Then
-                HeaderOutFlag = True
-                sw.Write(DialogTitle + vbNewLine)
-                sw.Write(vbNewLine)
-            End If
+                ' DialogTitle is written once per run as the file header.
+                If HeaderOutFlag = False Then
+                    HeaderOutFlag = True
+                    sw.Write(DialogTitle + vbNewLine)
+                    sw.Write(vbNewLine)
+                End If
 
-            'LogList()に追加書き込み
-            If Left(LogErrorOutData, 6) = "------" Then
-                ' Lines starting with "------" are written as they are, with no timestamp.
-                sw.Write(LogErrorOutData + vbNewLine)
-            Else
-                sw.Write(Format(Now, "yyyy/MM/dd") + "  " + DateTime.Now.ToString("HH:mm:ss.fff") + "  " + LogErrorOutData + vbNewLine)
-            End If
+                'LogList()に追加書き込み
+                If Left(LogErrorOutData, 6) = "------" Then
+                    ' Lines starting with "------" are written as they are, with no timestamp.
+                    sw.Write(LogErrorOutData + vbNewLine)
+                Else
+                    sw.Write(Format(Now, "yyyy/MM/dd") + "  " + DateTime.Now.ToString("HH:mm:ss.fff") + "  " + LogErrorOutData + vbNewLine)
+                End If
 
-            'ファイルを閉じる
-            sw.Close()
+                'ファイルを閉じる
+                sw.Close()
+            End Using
         Catch ex As Exception
-            ' A write failure is reported through this same routine, and then the program ends.
+            ' A write failure is reported through this same routine once, and then the program
+            ' ends; a failure of that report ends it at once.
             DialogMessage = " ■ ModuleName = " & tFuncName & " LineNumber = " & "59" & vbNewLine _
                    & ex.Message
-            LogErrorOut(CallModule:=tFuncName, LogErrorOutData:=DialogMessage)
+            If CallModule <> tFuncName Then LogErrorOut(CallModule:=tFuncName, LogErrorOutData:=DialogMessage)
             End
         End Try
 

@@ -26,13 +26,14 @@ Module ModuleLogOut
                                  + Format(Now, "yyyy_MM_dd") + "  " + DayOfWeek + "  " + DateTime.Now.ToString("HH_mm_ss") + " LogOut.txt"
             End If
 
-            Dim sw As New System.IO.StreamWriter(LogOutPathName + "\" + LogOutFileName, True _
-                                                              , System.Text.Encoding.GetEncoding("Shift_JIS"))
-            'LogList()に追加書き込み
-            sw.Write(Format(Now, "yyyy/MM/dd") + "  " + DayOfWeek + "  " + DateTime.Now.ToString("HH:mm:ss.fff") + "  " + LogData + vbNewLine)
+            Using sw As New System.IO.StreamWriter(LogOutPathName + "\" + LogOutFileName, True _
+                                                                  , System.Text.Encoding.GetEncoding("Shift_JIS"))
+                'LogList()に追加書き込み
+                sw.Write(Format(Now, "yyyy/MM/dd") + "  " + DayOfWeek + "  " + DateTime.Now.ToString("HH:mm:ss.fff") + "  " + LogData + vbNewLine)
 
-            'ファイルを閉じる
-            sw.Close()
+                'ファイルを閉じる
+                sw.Close()
+            End Using
         End If
 
     End Sub

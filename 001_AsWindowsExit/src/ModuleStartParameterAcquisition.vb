@@ -18,7 +18,11 @@ Module ModuleStartParameterAcquisition
                 ExecutePathFileName = ParameterOne
                 ' Expects a "\" in the path and a "." in the file name. For example,
                 ' C:\Tools\Prog.exe gives the path C:\Tools, the file Prog.exe and the base name
-                ' Prog.
+                ' Prog. A name typed at a console may lack either; the program's own path then
+                ' stands in for it.
+                If InStr(ExecutePathFileName, "\") = 0 Or InStrRev(ExecutePathFileName, ".") < InStrRev(ExecutePathFileName, "\") Then
+                    ExecutePathFileName = Application.StartupPath & "\" & IO.Path.GetFileName(Application.ExecutablePath)
+                End If
                 ExecutePathName = Left(ExecutePathFileName, InStrRev(ExecutePathFileName, "\") - 1)
                 ExecuteFileName = Right(ExecutePathFileName, Len(ExecutePathFileName) - InStrRev(ExecutePathFileName, "\"))
                 ExecuteBaseName = Left(ExecuteFileName, InStrRev(ExecuteFileName, ".") - 1)

@@ -111,6 +111,7 @@ Public Class FormMain
             ' Every pass adds exactly one row, so Cnt equals the number of items that the
             ' colouring loop walks through.
             Cnt += 1
+            gOneProcess.Dispose()
         Next
 
         If CheckBoxAutoResizeColumn.Checked Then

@@ -11,7 +11,11 @@ Module ModuleStartParameterAcquisition
                 '------------------------------------------------------------------------------
                 ExecutePathFileName = StartArguments
                 ' The path is split at the last backslash: "C:\Tools\App.exe" gives "C:\Tools",
-                ' then "App.exe", then "App".
+                ' then "App.exe", then "App". A name typed at a console may lack the backslash or
+                ' the extension; the program's own path then stands in for it.
+                If InStr(ExecutePathFileName, "\") = 0 Or InStrRev(ExecutePathFileName, ".") < InStrRev(ExecutePathFileName, "\") Then
+                    ExecutePathFileName = Application.StartupPath & "\" & IO.Path.GetFileName(Application.ExecutablePath)
+                End If
                 ExecutePathName = Left(ExecutePathFileName, InStrRev(ExecutePathFileName, "\", , CompareMethod.Binary) - 1)
                 ExecuteFileName = Right(ExecutePathFileName, Len(ExecutePathFileName) - InStrRev(ExecutePathFileName, "\", , CompareMethod.Binary))
                 ExecuteBaseName = Left(ExecuteFileName, InStrRev(ExecuteFileName, ".", , CompareMethod.Binary) - 1)

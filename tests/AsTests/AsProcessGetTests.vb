@@ -75,6 +75,9 @@ Public Class AsProcessGetTests
         Output = Gui.RunChild("AsProcessGet", "/H")
         Assert.Contains("/FormPositionReset", Output)
         Assert.DoesNotContain("TITLE", Output)
+
+        ' Typed at a console, the program's name holds no folder.
+        Assert.Contains("TITLE AsTests.exe  Ver 0.79 ", Gui.RunChildAs("AsTests.exe", "AsProcessGet"))
     End Sub
 
     <Fact>

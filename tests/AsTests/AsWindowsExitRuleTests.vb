@@ -33,6 +33,7 @@ Public Class AsWindowsExitRuleTests
     Sub FolderPathsAreLaidOutALevelALine()
         Assert.Equal("D:\Works" & vbNewLine & Space(8) & "\aaa" & vbNewLine & Space(11) & "\bbb.log", FuncFolderResolution("Test", "D:\Works\aaa\bbb.log", "", 5, 3))
         Assert.Equal("> \\server" & vbNewLine & Space(5) & "\share" & vbNewLine & Space(7) & "\f.txt", FuncFolderResolution("Test", "\\server\share\f.txt", "> ", 3, 2))
+        Assert.Equal("> \\server" & vbNewLine & Space(5), FuncFolderResolution("Test", "\\server", "> ", 3, 2))
         Assert.Equal("> name", FuncFolderResolution("Test", "name", "> ", 3, 2))
         Gui.Answer(DialogResult.Yes)
         Assert.Equal("", FuncFolderResolution("Test", "", "", 3, 2))
@@ -49,6 +50,20 @@ Public Class AsWindowsExitRuleTests
         Assert.Equal("    1:35", ModuleInitialize.LapDateTime)
         ElapsedTime2("Test", "2018/04/05 06:00:00", "2018/04/06 07:00:00", False, True)
         Assert.Equal("1.01:00:00", ModuleInitialize.LapDateTime)
+        ' "Now" is read in the fixed layout whatever the culture writes dates in.
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            ElapsedTime2("Test", "Now", "Now", True, True)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+        Assert.Matches("^\d{4}/\d\d/\d\d \d\d:\d\d:\d\d$", ModuleInitialize.StartDateTime)
+    End Sub
+
+    <Fact>
+    Sub AnErrorLogThatCannotBeWrittenEndsTheProgram()
+        Assert.Equal("EXIT 0", Gui.RunChild("AsWindowsExit.LogErrorOut"))
     End Sub
 
 End Class

@@ -48,6 +48,9 @@ Public Class AsWindowsExitTests
         Output = Gui.RunChild("AsWindowsExit", "/H", "/TestMode")
         Assert.Contains("/FormPositionReset", Output)
         Assert.DoesNotContain("TITLE", Output)
+
+        ' Typed at a console, the program's name holds no folder.
+        Assert.Contains("TITLE AsTests.exe  Ver 2.39 ", Gui.RunChildAs("AsTests.exe", "AsWindowsExit"))
     End Sub
 
     <Fact>
@@ -57,6 +60,7 @@ Public Class AsWindowsExitTests
             .RunName1 = "No run file" : .RunPath1 = Folder : .RunFile1 = "missing.sh" : .RunFlag1 = True
             .RunName2 = "No check path" : .RunPath2 = Folder : .RunFile2 = "run.sh" : .RunFlag2 = True : .CheckPath2 = Folder & "\missing"
             .ProcessKillName0 = "sleep Invalid" : .ProcessKillFlag0 = True
+            .ProcessKillName1 = "AsNoSuchProcess Invalid" : .ProcessKillFlag1 = True
             .AutoUpdate = True : .UpdateInterval = 200
         End With
         Using Sleeper As Process = Process.Start("sleep", "60")
@@ -137,6 +141,37 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
+    Sub W5_ClicksDuringTheRunSkipNoKillAndAbortCancelsTheAction()
+        ModuleInitialize.TestModeFlag = True
+        With AsWindowsExit.My.Settings
+            .LastMode = "ReBoot"
+            .ProcessKillName0 = "sleep" : .ProcessKillFlag0 = True
+            .ProcessKillName1 = "tail" : .ProcessKillFlag1 = True
+        End With
+        Using Sleeper As Process = Process.Start("sleep", "60"), Tail As Process = Process.Start("tail", "-f /dev/null")
+            Main.Show()
+            Gui.Answer()
+            ' Update is clicked while the first kill lets events through, Abort once the countdown runs.
+            Dim Clicks As New Timer With {.Interval = 50}
+            Dim Ticks As Integer = 0
+            AddHandler Clicks.Tick, Sub()
+                                        Ticks += 1
+                                        If Ticks = 1 Then Main.ButtonUpdate.PerformClick()
+                                        If Main.ButtonOK.Text.EndsWith("Sec") Then
+                                            Clicks.Stop()
+                                            Main.ButtonClose.PerformClick()
+                                        End If
+                                    End Sub
+            Clicks.Start()
+            Main.ButtonOK.PerformClick()
+            Clicks.Dispose()
+            Assert.True(Tail.WaitForExit(2000))
+        End Using
+        Assert.DoesNotContain(Gui.Boxes, Function(Box) Box.Contains("ExitWindows"))
+        Assert.Equal("Close", Main.ButtonClose.Text)
+    End Sub
+
+    <Fact>
     Sub W6_SettingScreenSavesAndReturnsToTheSettingsAsTheyStand()
         AsWindowsExit.My.Settings.RunName0 = "Shown before"
         Dim Setting As FormSetting = OpenSetting()
@@ -159,6 +194,13 @@ Public Class AsWindowsExitTests
         Dim Output As String = Gui.RunChild("AsWindowsExit.End")
         Assert.Contains("SETTING True", Output)
         Assert.DoesNotContain("NOT ENDED", Output)
+    End Sub
+
+    <Fact>
+    Sub W6_ExportOfAHeldImportFileIsReportedAndEnds()
+        Dim Output As String = Gui.RunChild("AsWindowsExit.Export")
+        Assert.Contains("Source line = 294", Output)
+        Assert.EndsWith("EXIT 0", Output)
     End Sub
 
     <Fact>

@@ -25,6 +25,20 @@ Module Child
                 Console.Out.Flush()
                 AsWindowsExit.My.Forms.FormSetting.ButtonReStart.PerformClick()
                 Console.WriteLine("NOT ENDED")
+            Case "AsWindowsExit.Export"
+                AsWindowsExit.My.Forms.FormMain.Show()
+                AsWindowsExit.My.Forms.FormMain.ButtonSetting.PerformClick()
+                Gui.Pump(5000, Function() AsWindowsExit.My.Forms.FormSetting.ButtonExport.Enabled)
+                ' The import file is held open, as an editor holds it.
+                Using Held As New FileStream(AsWindowsExit.ModuleInitialize.ExecutePathName & "\" & AsWindowsExit.ModuleInitialize.ExecuteBaseName & ".Setting.Inport.csv", FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                    AsWindowsExit.My.Forms.FormSetting.ButtonExport.PerformClick()
+                End Using
+                Console.WriteLine("NOT ENDED")
+            Case "AsWindowsExit.LogErrorOut"
+                ' The error log's folder is gone.
+                Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
+                AsWindowsExit.ModuleLogErrorOut.LogErrorOut("Test", "Error")
+                Console.WriteLine("NOT ENDED")
             Case "AsProcessGet"
                 AsProcessGet.My.Settings.FormMain_Left = 50
                 Dim Main As AsProcessGet.FormMain = AsProcessGet.My.Forms.FormMain

@@ -42,17 +42,22 @@ Module Gui
 
     ''' <summary>
     ''' Starts this assembly as the program named (see Child.Run) with the switches, as a user
-    ''' starts it, and returns what it printed once it has ended.
+    ''' starts it, and returns what it printed once it has ended, then its exit code.
     ''' </summary>
     Function RunChild(Program As String, ParamArray Switches() As String) As String
-        Dim Start As New ProcessStartInfo("mono", "'.\AsTests.exe' " & String.Join(" ", Switches)) With {
+        Return RunChildAs("'.\AsTests.exe'", Program, Switches)
+    End Function
+
+    ''' <summary>RunChild, with the program's file named as Exe on the command line.</summary>
+    Function RunChildAs(Exe As String, Program As String, ParamArray Switches() As String) As String
+        Dim Start As New ProcessStartInfo("mono", Exe & " " & String.Join(" ", Switches)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True,
             .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
         Start.EnvironmentVariables("AS_CHILD") = Program
         Using Started As Process = Process.Start(Start)
             Dim Output As String = Started.StandardOutput.ReadToEnd()
             Assert.True(Started.WaitForExit(60000), Output)
-            Return Output
+            Return Output & "EXIT " & Started.ExitCode
         End Using
     End Function
 
