@@ -89,7 +89,7 @@ Public Class FormAdmin
     ''' Fires when a move or resize drag ends. Only the Normal state is saved, so maximized bounds
     ''' never overwrite the restorable position.
     ''' </summary>
-    Private Sub FormMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub FormAdmin_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Dim ThisSub As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name  '// このサブルーチンの名前
         If Me.WindowState = FormWindowState.Normal Then
             '   -------------------------------------------------------------------------

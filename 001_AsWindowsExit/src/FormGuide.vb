@@ -76,7 +76,7 @@ Public Class FormGuide
         End
     End Sub
 
-    Private Sub FormMain_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
+    Private Sub FormGuide_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         Dim ThisMethodName As String = ThisFormName + "." + System.Reflection.MethodBase.GetCurrentMethod().Name
 
         ' Only Normal bounds are saved; a minimized or maximized window would otherwise store
@@ -107,7 +107,7 @@ Public Class FormGuide
         ButtonReturn.Select()
     End Sub
 
-    Private Sub ButtonFileCopy_Click(sender As Object, e As EventArgs) Handles ButtonExecution.Click
+    Private Sub ButtonExecution_Click(sender As Object, e As EventArgs) Handles ButtonExecution.Click
         Process.Start(ExecutePathName + "\" + ExecuteFileName)
         ButtonReturn.Select()
     End Sub

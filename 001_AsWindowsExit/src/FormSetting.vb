@@ -187,7 +187,7 @@ Public Class FormSetting
             End
         End If
     End Sub
-    Private Sub FormMain_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
+    Private Sub FormSetting_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
         Dim ThisMethod As String = ThisFormName & "." & Reflection.MethodBase.GetCurrentMethod().Name
 
         Select Case Me.WindowState()
@@ -701,7 +701,7 @@ Public Class FormSetting
         ButtonEdit.Enabled = IO.File.Exists(InportPathFileName)     '20190602
         ButtonInport.Enabled = IO.File.Exists(InportPathFileName)   '20190602
     End Sub
-    Private Sub ButtonConfigFilePath_Click(sender As Object, e As EventArgs) Handles ButtonUserConfigFilePath.Click
+    Private Sub ButtonUserConfigFilePath_Click(sender As Object, e As EventArgs) Handles ButtonUserConfigFilePath.Click
         Dim ThisMethod As String = ThisFormName & "." & Reflection.MethodBase.GetCurrentMethod().Name
 
         MsgBox(FuncFolderResolution(ThisMethod, UserConfigFilePath, "", 3, 2), MsgBoxStyle.OkOnly, "  User.Config.FilePath")  '20180727
