@@ -365,8 +365,8 @@ Public Class FormSetting
         LabelInportData.Text = "InportData"
 
         Dim lineCurrent As String
-        Dim SettingValue As String = ""
-        Dim SettingName As String
+        Dim SettingName As String = ""
+        Dim SettingValue As String
         Dim RecordCount As Integer = 0
         Dim SettingCount As Integer = 0
         Dim fileReader As New IO.StreamReader(InportPathFileName, System.Text.Encoding.GetEncoding("Shift-JIS")) '20180726
@@ -393,8 +393,8 @@ Public Class FormSetting
             ' Records before it were applied in memory but never saved, since Save runs only after
             ' the loop.
             If InStr(lineCurrent, ",") = 0 Then
-                SettingValue = lineCurrent
-                SettingName = ""
+                SettingName = lineCurrent
+                SettingValue = ""
                 DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                 "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                 "   Source line = 402" & vbNewLine & vbNewLine & _
@@ -405,14 +405,13 @@ Public Class FormSetting
                 DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation, DialogTitle) '20190406  システムエラー
                 End
             Else
-                ' Despite the names, SettingValue receives the setting's name and SettingName
-                ' receives its value. For "FormMain_Left,300" the comma is at 14, so SettingValue
-                ' is Left(13) = "FormMain_Left" and SettingName is Right(17 - 14) = "300". Only
-                ' the first comma splits, so a value may contain commas but a name may not.
-                SettingValue = Strings.Left(lineCurrent, InStr(lineCurrent, ",") - 1)
-                SettingName = Strings.Right(lineCurrent, Len(lineCurrent) - InStr(lineCurrent, ","))
-                If Strings.Left(SettingName, 1) = "'" And InStr(SettingName, """") <> 0 Then
-                    SettingName = Mid(SettingName, 2)
+                ' For "FormMain_Left,300" the comma is at 14, so SettingName is Left(13) =
+                ' "FormMain_Left" and SettingValue is Right(17 - 14) = "300". Only the first comma
+                ' splits, so a value may contain commas but a name may not.
+                SettingName = Strings.Left(lineCurrent, InStr(lineCurrent, ",") - 1)
+                SettingValue = Strings.Right(lineCurrent, Len(lineCurrent) - InStr(lineCurrent, ","))
+                If Strings.Left(SettingValue, 1) = "'" And InStr(SettingValue, """") <> 0 Then
+                    SettingValue = Mid(SettingValue, 2)
                 End If
             End If
 
@@ -420,18 +419,18 @@ Public Class FormSetting
 
             ' UCase makes "true", "True" and "TRUE" all Boolean. An empty value stores an empty
             ' string, which My.Settings rejects for any setting not declared as String.
-            Select Case UCase(SettingName)
+            Select Case UCase(SettingValue)
                 Case ""
                     SettingType = "Unspecified"
                     Try
-                        My.Settings.Item(SettingValue) = ""
+                        My.Settings.Item(SettingName) = ""
                     Catch ex As Exception                   '20190405
                         DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                 "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                 "   Source line = 442" & vbNewLine & vbNewLine & _
-                                "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                "設定名 = '" & SettingName & "'" & vbNewLine & _
                                 "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                "設定値 = '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                "設定値 = '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                 "エラーが発生しました。" & vbNewLine & vbNewLine & _
                                 "    設定値が 空文字列 です。" & vbNewLine & vbNewLine & _
                                 "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
@@ -446,14 +445,14 @@ Public Class FormSetting
                 Case "TRUE"
                     SettingType = "Boolean"
                     Try
-                        My.Settings.Item(SettingValue) = True
+                        My.Settings.Item(SettingName) = True
                     Catch ex As Exception               '20190405
                         DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                 "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                 "   Source line = 475" & vbNewLine & vbNewLine & _
-                                "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                "設定名 = '" & SettingName & "'" & vbNewLine & _
                                 "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                "設定値 = '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                "設定値 = '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                 "エラーが発生しました。" & vbNewLine & vbNewLine & _
                                 "    設定値を True に変更するのに失敗しました。" & vbNewLine & vbNewLine & _
                                 "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
@@ -465,14 +464,14 @@ Public Class FormSetting
                 Case "FALSE"
                     SettingType = "Boolean"
                     Try
-                        My.Settings.Item(SettingValue) = False
+                        My.Settings.Item(SettingName) = False
                     Catch ex As Exception                   '20190405
                         DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                 "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                 "   Source line = 507" & vbNewLine & vbNewLine & _
-                                "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                "設定名 = '" & SettingName & "'" & vbNewLine & _
                                 "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                "設定値 = '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                "設定値 = '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                 "エラーが発生しました。" & vbNewLine & vbNewLine & _
                                 "    設定値を False に変更するのに失敗しました。" & vbNewLine & vbNewLine & _
                                 "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
@@ -486,8 +485,8 @@ Public Class FormSetting
                 ' stops the scan.
                 Case Else
                     Dim CountI = 0
-                    For CountI = 1 To Len(SettingName)
-                        Select Case Mid(SettingName, CountI, 1)
+                    For CountI = 1 To Len(SettingValue)
+                        Select Case Mid(SettingValue, CountI, 1)
                             Case "+", "-"                           '20190613
                             Case "0" To "9"
                                 SettingType = "Integer"
@@ -501,16 +500,16 @@ Public Class FormSetting
                     Select Case SettingType
                         Case "String"                           '20190613
                             Try
-                                My.Settings.Item(SettingValue) = SettingName
+                                My.Settings.Item(SettingName) = SettingValue
                             Catch ex As Exception
                                 DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                         "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                         "   Source line = 562" & vbNewLine & vbNewLine & _
-                                        "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                        "設定名 = '" & SettingName & "'" & vbNewLine & _
                                         "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                        "設定値 = '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                        "設定値 = '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                         "エラーが発生しました。" & vbNewLine & vbNewLine & _
-                                        "    設定名 " & SettingValue & " が未定義です。" & vbNewLine & vbNewLine & _
+                                        "    設定名 " & SettingName & " が未定義です。" & vbNewLine & vbNewLine & _
                                         "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                                 SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
                                 DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
@@ -525,21 +524,21 @@ Public Class FormSetting
                                 ' throw. A digit-only value for a String setting therefore fails
                                 ' here and is stored as text below. An overflow such as
                                 ' "99999999999" also falls back to text.
-                                SettingValueTypeInt = Integer.Parse(SettingName)
-                                My.Settings.Item(SettingValue) = SettingValueTypeInt
+                                SettingValueTypeInt = Integer.Parse(SettingValue)
+                                My.Settings.Item(SettingName) = SettingValueTypeInt
                             Catch ex As Exception
                                 SettingValueTryFlag = True
                             End Try
                             If SettingValueTryFlag Then
                                 Try
-                                    My.Settings.Item(SettingValue) = SettingName.ToString
+                                    My.Settings.Item(SettingName) = SettingValue
                                 Catch ex As Exception
                                     DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                             "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                             "   Source line = 608" & vbNewLine & vbNewLine & _
-                                            "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                            "設定名 = '" & SettingName & "'" & vbNewLine & _
                                             "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                            "設定値 = '" & SettingValueTypeInt.ToString & "' , '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                            "設定値 = '" & SettingValueTypeInt.ToString & "' , '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                             "Integer としての設定に失敗しました。" & vbNewLine & vbNewLine & _
                                             "String  としての設定も失敗しました。" & vbNewLine & vbNewLine & _
                                             "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
@@ -554,21 +553,21 @@ Public Class FormSetting
                             Try
                                 ' Same fallback as for Integer: a parse or type failure retries
                                 ' the assignment with the raw text.
-                                SettingValueTypeSng = Single.Parse(SettingName)
-                                My.Settings.Item(SettingValue) = SettingValueTypeSng
+                                SettingValueTypeSng = Single.Parse(SettingValue)
+                                My.Settings.Item(SettingName) = SettingValueTypeSng
                             Catch ex As Exception
                                 SettingValueTryFlag = True
                             End Try
                             If SettingValueTryFlag Then
                                 Try
-                                    My.Settings.Item(SettingValue) = SettingName.ToString
+                                    My.Settings.Item(SettingName) = SettingValue
                                 Catch ex As Exception
                                     DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                             "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                             "   Source line = 654" & vbNewLine & vbNewLine & _
-                                            "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                            "設定名 = '" & SettingName & "'" & vbNewLine & _
                                             "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                            "設定値 = '" & SettingValueTypeSng.ToString & "' , '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                            "設定値 = '" & SettingValueTypeSng.ToString & "' , '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                             "Single としての設定に失敗しました。" & vbNewLine & vbNewLine & _
                                             "String  としての設定も失敗しました。" & vbNewLine & vbNewLine & _
                                             "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
@@ -580,14 +579,14 @@ Public Class FormSetting
                             End If
                         Case Else                           '20190613
                             Try
-                                My.Settings.Item(SettingValue) = SettingName
+                                My.Settings.Item(SettingName) = SettingValue
                             Catch ex As Exception
                                 DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                         "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                         "   Source line = 687" & vbNewLine & vbNewLine & _
-                                        "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                        "設定名 = '" & SettingName & "'" & vbNewLine & _
                                         "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                        "設定値 = '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                        "設定値 = '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                         "エラーが発生しました。" & vbNewLine & vbNewLine & _
                                         "    原因は不明です。" & vbNewLine & vbNewLine & _
                                         "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
@@ -606,9 +605,9 @@ Public Class FormSetting
                         Try
                             DialogMessage = RecordCount.ToString & " '" & lineCurrent & "'" & vbNewLine & _
                                                        vbNewLine & _
-                                            "設定名  " & SettingValue & vbNewLine & _
+                                            "設定名  " & SettingName & vbNewLine & _
                                             "変数型  " & SettingType & vbNewLine & _
-                                            "設定値  " & My.Settings.Item(SettingValue) & vbNewLine & _
+                                            "設定値  " & My.Settings.Item(SettingName) & vbNewLine & _
                                             vbNewLine & _
                                             "はい            見ながら続ける" & vbNewLine & _
                                             "いいえ         見ないで続ける" & vbNewLine & _
@@ -619,9 +618,9 @@ Public Class FormSetting
                             DialogMessage = "  Record count = " & RecordCount.ToString & vbNewLine & _
                                         "     Read data = '" & lineCurrent & "'" & vbNewLine & _
                                         "   Source line = 730" & vbNewLine & vbNewLine & _
-                                        "設定名 = '" & SettingValue & "'" & vbNewLine & _
+                                        "設定名 = '" & SettingName & "'" & vbNewLine & _
                                         "変数型 = '" & SettingType & "'" & vbNewLine & _
-                                        "設定値 = '" & SettingName & "'" & vbNewLine & vbNewLine & _
+                                        "設定値 = '" & SettingValue & "'" & vbNewLine & vbNewLine & _
                                         "エラーが発生しました。" & vbNewLine & vbNewLine & _
                                         "    原因は不明です。" & vbNewLine & vbNewLine & _
                                         "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
