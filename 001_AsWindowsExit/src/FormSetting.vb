@@ -435,8 +435,8 @@ Public Class FormSetting
                                 "    設定値が 空文字列 です。" & vbNewLine & vbNewLine & _
                                 "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                         SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                         ' Cancel on any error dialog ends the application before My.Settings.Save,
                         ' so nothing from this import is persisted. OK skips only this record and
                         ' goes on.
@@ -457,8 +457,8 @@ Public Class FormSetting
                                 "    設定値を True に変更するのに失敗しました。" & vbNewLine & vbNewLine & _
                                 "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                         SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                         If DialogAnswer = MsgBoxResult.Cancel Then End
                     End Try
                 Case "FALSE"
@@ -476,8 +476,8 @@ Public Class FormSetting
                                 "    設定値を False に変更するのに失敗しました。" & vbNewLine & vbNewLine & _
                                 "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                         SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                         If DialogAnswer = MsgBoxResult.Cancel Then End
                     End Try
                 ' Any other value is classified by its characters. Signs are skipped, digits and
@@ -512,8 +512,8 @@ Public Class FormSetting
                                         "    設定名 " & SettingName & " が未定義です。" & vbNewLine & vbNewLine & _
                                         "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                                 SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                                DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                                DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                                 If DialogAnswer = MsgBoxResult.Cancel Then End
                             End Try
                         Case "Integer"                      '20190613
@@ -543,8 +543,8 @@ Public Class FormSetting
                                             "String  としての設定も失敗しました。" & vbNewLine & vbNewLine & _
                                             "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                                     SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                                     If DialogAnswer = MsgBoxResult.Cancel Then End
                                 End Try
                             End If
@@ -572,8 +572,8 @@ Public Class FormSetting
                                             "String  としての設定も失敗しました。" & vbNewLine & vbNewLine & _
                                             "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                                     SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                                     If DialogAnswer = MsgBoxResult.Cancel Then End
                                 End Try
                             End If
@@ -590,8 +590,8 @@ Public Class FormSetting
                                         "エラーが発生しました。" & vbNewLine & vbNewLine & _
                                         "    原因は不明です。" & vbNewLine & vbNewLine & _
                                         "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
-                                DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                             MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                                DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                             MsgBoxStyle.OkCancel, DialogTitle) '20190516
                                 SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
                                 If DialogAnswer = MsgBoxResult.Cancel Then End
                             End Try
@@ -625,8 +625,8 @@ Public Class FormSetting
                                         "    原因は不明です。" & vbNewLine & vbNewLine & _
                                         "        無視して処理を継続します。" & vbNewLine & vbNewLine & ex.Message
                             SettingErrorLog(ThisMethod, DialogMessage)  '性能テスト対応
-                            DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Critical Or _
-                                                     MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, DialogTitle) '20190516
+                            DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or _
+                                                     MsgBoxStyle.OkCancel, DialogTitle) '20190516
                             If DialogAnswer = MsgBoxResult.Cancel Then End
                         End Try
                     End If

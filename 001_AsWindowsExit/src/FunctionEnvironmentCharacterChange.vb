@@ -97,10 +97,7 @@ Module FunctionEnvironmentCharacterChange
                              & "    はい : 表示して継続    いいえ : 非表示で継続    キャンセル : 終了"
                         ' After an earlier "No", expansion stops here without asking.
                         If ErrorsContinueFlag = True Then Exit Do
-                        ' OkCancel 1 + AbortRetryIgnore 2 = 3, which is YesNoCancel, matching the
-                        ' はい/いいえ/キャンセル prompt. Critical 16 + Question 32 = 48 shows the
-                        ' Exclamation icon.
-                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical + MsgBoxStyle.Question, DialogTitle)
+                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, DialogTitle)
                         Select Case DialogAnswer
                             ' End stops the whole program at once, and form closing events do not
                             ' run. Yes and No both leave the loop, and only No also silences later
@@ -153,7 +150,7 @@ Module FunctionEnvironmentCharacterChange
                          & vbNewLine _
                          & "    はい : 表示して継続    いいえ : 非表示で継続    キャンセル : 終了"
                     If ErrorsContinueFlag = True Then Exit Do
-                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical + MsgBoxStyle.Question, DialogTitle)
+                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, DialogTitle)
                     Select Case DialogAnswer
                         Case MsgBoxResult.Cancel
                             End                               ' End 文ですべてを終了 
@@ -204,7 +201,7 @@ Module FunctionEnvironmentCharacterChange
                              & vbNewLine _
                              & "    はい : 表示して継続    いいえ : 非表示で継続    キャンセル : 終了"
                     If ErrorsContinueFlag = True Then Exit Do
-                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Critical + MsgBoxStyle.Question, DialogTitle)
+                    DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, DialogTitle)
                     Select Case DialogAnswer
                         Case MsgBoxResult.Cancel
                             End                               ' End 文ですべてを終了 

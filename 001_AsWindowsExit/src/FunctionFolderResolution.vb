@@ -32,8 +32,7 @@ Module FunctionFolderResolution
         ' Every call is logged, including the empty-path case.
         LogOut(CallModule:=tFuncName, LogData:=tFuncName & "  " & TargetPathName)
 
-        ' YesNo 4 + Critical 16 + Question 32 = 52: Yes/No buttons with the Exclamation icon. Yes
-        ' returns "", and No ends the program.
+        ' Yes returns "", and No ends the program.
         If TargetPathName = "" Then                                                      ' 引数が無い場合のチェック
             DialogMessage = "FuncFolderResolution が引数無しで呼び出されました。" & vbNewLine _
                    & vbNewLine _
@@ -41,7 +40,7 @@ Module FunctionFolderResolution
                    & CallModule & vbNewLine _
                    & vbNewLine _
                    & "無視して継続します。"
-            DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, DialogTitle)
+            DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, DialogTitle)
             If DialogAnswer = MsgBoxResult.Yes Then
                 FuncFolderResolution = ""
             Else
