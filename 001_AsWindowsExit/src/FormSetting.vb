@@ -743,10 +743,10 @@ Public Class FormSetting
             fileWriter.Write(vbNewLine)
         End If
         fileWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & Format(Now, "HH:mm:ss.fff") & vbNewLine)      '20180710
-        fileWriter.Write(Format("----------------------------------------------------------------" & vbNewLine, ""))
-        fileWriter.Write(Format("    ErrorCount = " & ErrorLogCount.ToString & vbNewLine, ""))
+        fileWriter.Write("----------------------------------------------------------------" & vbNewLine)
+        fileWriter.Write("    ErrorCount = " & ErrorLogCount.ToString & vbNewLine)
         fileWriter.Write(ErrorMessage & vbNewLine)
-        fileWriter.Write(Format("----------------------------------------------------------------" & vbNewLine, ""))
+        fileWriter.Write("----------------------------------------------------------------" & vbNewLine)
         fileWriter.Write(vbNewLine)     '20180712
         fileWriter.Close()
     End Sub

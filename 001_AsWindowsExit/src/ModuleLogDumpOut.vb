@@ -32,12 +32,12 @@ Module ModuleLogDumpOut
                 ' 追加書き込みモードでファイルを開く
                 Dim sw2 As New System.IO.StreamWriter(LogDumpOutPathName + "\" + LogDumpOutFileName, AppendFlag _
                                                       , System.Text.Encoding.GetEncoding("Shift_JIS"))
-                Dim ApnthsName As String = System.Windows.Forms.Application.ExecutablePath
+                Dim AppPathName As String = System.Windows.Forms.Application.ExecutablePath
                 Dim LogPathName As String = ""
                 Dim LogName As String = ""
                 ' Splits the executable path at its last directory separator into folder and file name.
-                LogPathName = Left(ApnthsName, InStrRev(ApnthsName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare) - 1)
-                LogName = Right(ApnthsName, Len(ApnthsName) - InStrRev(ApnthsName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare))
+                LogPathName = Left(AppPathName, InStrRev(AppPathName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare) - 1)
+                LogName = Right(AppPathName, Len(AppPathName) - InStrRev(AppPathName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare))
 
                 'LogList()に追加書き込み
                 sw2.Write("--------------  ----------------------------------------------------------------" + vbNewLine)

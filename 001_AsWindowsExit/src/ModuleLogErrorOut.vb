@@ -20,7 +20,6 @@ Module ModuleLogErrorOut
 
         ' The name is built on the first error, so all errors of a run share one file.
         If LogErrorOutFileName = "" Then
-            LogErrorOutPathName = LogErrorOutPathName                ' 上書きするべきファイル以外
             LogErrorOutFileName = DialogTitlePrefix + ProgramTitle + " " + tFuncName + " " + ComputerName + " " + UserName + " " _
                                   + Format(Now, "yyyy_MM_dd") + " " + DayOfWeek + " " _
                                   + Format(Now, "HH_mm_ss") + ".txt"

@@ -99,7 +99,7 @@ Public Class FormMain
 
             Try
                 ' リスビューの行フィールドの空を定義
-                Dim TempListViewAcollection As String() = {aProcessName, aId, aFileName, aTotalProcessorTime.ToString, aWorkingSet64, aInformation}
+                Dim TempListViewAcollection As String() = {aProcessName, aId, aFileName, aTotalProcessorTime, aWorkingSet64, aInformation}
                 ListView1.Items.Add(New ListViewItem(TempListViewAcollection))
 
             Catch ex As Exception
