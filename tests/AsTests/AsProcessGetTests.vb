@@ -20,7 +20,7 @@ Public Class AsProcessGetTests
     End Sub
 
     <Fact>
-    Sub P1_StartTakesItsBoundsAndFillsTheList()
+    Sub StartTakesItsBoundsAndFillsTheList()
         With AsProcessGet.My.Settings
             .FormMain_Left = -4000 : .FormMain_Top = 250 : .FormMain_Width = 800 : .FormMain_Height = 400
         End With
@@ -36,7 +36,7 @@ Public Class AsProcessGetTests
     End Sub
 
     <Fact>
-    Sub P2_UpdateAndAutoResizeRefreshTheList()
+    Sub UpdateAndAutoResizeRefreshTheList()
         ShowMain()
         Dim Before As ListViewItem = Rows().First()
         Main.ButtonUpdate.PerformClick()
@@ -48,7 +48,7 @@ Public Class AsProcessGetTests
     End Sub
 
     <Fact>
-    Sub P3_ColumnClicksSortAndTurnTheDirection()
+    Sub ColumnClicksSortAndTurnTheDirection()
         ShowMain()
         Raise(Main.ListView1, "OnColumnClick", New ColumnClickEventArgs(1))
         Dim Ids As List(Of Integer) = Rows().Select(Function(Row) CInt(Row.SubItems(1).Text)).ToList()
@@ -62,7 +62,7 @@ Public Class AsProcessGetTests
     End Sub
 
     <Fact>
-    Sub P4_SwitchesAreReadAtStart()
+    Sub SwitchesAreReadAtStart()
         Dim Output As String = Gui.RunChild("AsProcessGet", "/F", "/LogOut", "/Admin_CorsorName=Aya", "/Bogus")
         Assert.Contains("'/Bogus'", Output)
         Assert.Contains("TITLE AsTests.exe  Ver 0.79 ", Output)
@@ -81,7 +81,7 @@ Public Class AsProcessGetTests
     End Sub
 
     <Fact>
-    Sub P5_CloseKeepsAutoResizeAndEndsAndMovesAreKept()
+    Sub CloseKeepsAutoResizeAndEndsAndMovesAreKept()
         Dim Output As String = Gui.RunChild("AsProcessGet.Close")
         Assert.DoesNotContain("NOT ENDED", Output)
         AsProcessGet.My.Settings.Reload()

@@ -35,7 +35,7 @@ Public Class AsWindowsExitTests
     End Function
 
     <Fact>
-    Sub W1_SwitchesAreReadAtStart()
+    Sub SwitchesAreReadAtStart()
         Dim Output As String = Gui.RunChild("AsWindowsExit", "/F", "/TestMode", "/LogOut", "/LogDumpOut", "/Bogus")
         Assert.Contains("BOX AsTests.exe  Ver 2.39  | ", Output)
         Assert.Contains("'/Bogus'", Output)
@@ -54,7 +54,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W2_ScanMarksEntriesAndForbiddenProcessesUntilTheyAreGone()
+    Sub ScanMarksEntriesAndForbiddenProcessesUntilTheyAreGone()
         With AsWindowsExit.My.Settings
             .RunName0 = "Present" : .RunPath0 = "%AS_TEST_FOLDER%" : .RunFile0 = "run.sh" : .RunFlag0 = True : .CheckPath0 = "%AS_TEST_FOLDER%"
             .RunName1 = "No run file" : .RunPath1 = Folder : .RunFile1 = "missing.sh" : .RunFlag1 = True
@@ -82,7 +82,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W3_AnActionIsSavedAndShown()
+    Sub AnActionIsSavedAndShown()
         Main.Show()
         Main.RadioButtonPowerOff.PerformClick()
         Assert.Equal(ModuleInitialize.DialogTitle & "  PowerOff", Main.Text)
@@ -92,7 +92,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W4_EntryBoxesKeepTheirFlags()
+    Sub EntryBoxesKeepTheirFlags()
         With AsWindowsExit.My.Settings
             .RunName0 = "Entry" : .RunPath0 = Folder : .RunFile0 = "run.sh"
             .ProcessKillName0 = "sleep Invalid"
@@ -111,7 +111,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W5_OkKillsRunsCountsDownAndActs()
+    Sub OkKillsRunsCountsDownAndActs()
         ModuleInitialize.TestModeFlag = True
         With AsWindowsExit.My.Settings
             .LastMode = "ReBoot"
@@ -141,7 +141,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W5_ClicksDuringTheRunSkipNoKillAndAbortCancelsTheAction()
+    Sub ClicksDuringTheRunSkipNoKillAndAbortCancelsTheAction()
         ModuleInitialize.TestModeFlag = True
         With AsWindowsExit.My.Settings
             .LastMode = "ReBoot"
@@ -172,7 +172,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W6_SettingScreenSavesAndReturnsToTheSettingsAsTheyStand()
+    Sub SettingScreenSavesAndReturnsToTheSettingsAsTheyStand()
         AsWindowsExit.My.Settings.RunName0 = "Shown before"
         Dim Setting As FormSetting = OpenSetting()
         Assert.False(Main.Visible)
@@ -190,21 +190,21 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W6_EndStopsTheProgram()
+    Sub EndStopsTheProgram()
         Dim Output As String = Gui.RunChild("AsWindowsExit.End")
         Assert.Contains("SETTING True", Output)
         Assert.DoesNotContain("NOT ENDED", Output)
     End Sub
 
     <Fact>
-    Sub W6_ExportOfAHeldImportFileIsReportedAndEnds()
+    Sub ExportOfAHeldImportFileIsReportedAndEnds()
         Dim Output As String = Gui.RunChild("AsWindowsExit.Export")
         Assert.Contains("Source line = 294", Output)
         Assert.EndsWith("EXIT 0", Output)
     End Sub
 
     <Fact>
-    Sub W6_ExportWritesEverySettingOfTheConfigFile()
+    Sub ExportWritesEverySettingOfTheConfigFile()
         AsWindowsExit.My.Settings.RunParameter0 = "say ""hi"""
         Dim Setting As FormSetting = OpenSetting()
         Gui.Answer(DialogResult.No)
@@ -221,7 +221,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W6_InportDetectsTypesAndLogsWhatItCannotSet()
+    Sub InportDetectsTypesAndLogsWhatItCannotSet()
         File.WriteAllLines(ModuleInitialize.ExecutePathName & "\" & ModuleInitialize.ExecuteBaseName & ".Setting.Inport.csv",
             {"RunName0,Imported, with comma", "RunFlag0,true", "UpdateInterval,1500", "RunPath0,1234", "NoSuchSetting,abc", "FormMain_Left,"}, Text.Encoding.GetEncoding("Shift_JIS"))
         Dim Setting As FormSetting = OpenSetting()
@@ -243,7 +243,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W6_UserConfigButtonsShowAndOpenTheFile()
+    Sub UserConfigButtonsShowAndOpenTheFile()
         Dim Setting As FormSetting = OpenSetting()
         Setting.ButtonUserConfigFilePath.PerformClick()
         Assert.EndsWith("user.config", Gui.Boxes.Last())
@@ -255,7 +255,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W7_AdminAndGuideScreens()
+    Sub AdminAndGuideScreens()
         Dim Setting As FormSetting = OpenSetting()
         Dim Admin As FormAdmin = AsWindowsExit.My.Forms.FormAdmin
         Admin.Show()
@@ -281,7 +281,7 @@ Public Class AsWindowsExitTests
     End Sub
 
     <Fact>
-    Sub W8_MovedFormsKeepTheirBounds()
+    Sub MovedFormsKeepTheirBounds()
         Dim Setting As FormSetting = OpenSetting()
         Main.Show()
         For Each Moved As Form In {Main, Setting, AsWindowsExit.My.Forms.FormAdmin, AsWindowsExit.My.Forms.FormGuide}
