@@ -33,11 +33,11 @@ Module ModuleLogDumpOut
                 Dim sw2 As New System.IO.StreamWriter(LogDumpOutPathName + "\" + LogDumpOutFileName, AppendFlag _
                                                       , System.Text.Encoding.GetEncoding("Shift_JIS"))
                 Dim AppPathName As String = System.Windows.Forms.Application.ExecutablePath
-                Dim LogPathName As String = ""
-                Dim LogName As String = ""
+                Dim ExePathName As String = ""
+                Dim ExeFileName As String = ""
                 ' Splits the executable path at its last directory separator into folder and file name.
-                LogPathName = Left(AppPathName, InStrRev(AppPathName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare) - 1)
-                LogName = Right(AppPathName, Len(AppPathName) - InStrRev(AppPathName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare))
+                ExePathName = Left(AppPathName, InStrRev(AppPathName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare) - 1)
+                ExeFileName = Right(AppPathName, Len(AppPathName) - InStrRev(AppPathName, IO.Path.DirectorySeparatorChar, , vbBinaryCompare))
 
                 'LogList()に追加書き込み
                 sw2.Write("--------------  ----------------------------------------------------------------" + vbNewLine)
@@ -46,9 +46,9 @@ Module ModuleLogDumpOut
                 sw2.Write("   LogPathName  " + FuncFolderResolution(CallModule:=tFuncName, TargetPathName:=LogDumpOutPathName _
                                                , HeadTitle:="", HeadSpace:=18, TabSpace:=2) + vbNewLine)
                 sw2.Write("   LogFileName  " + LogDumpOutFileName + vbNewLine)
-                sw2.Write("   ExePathName  " + FuncFolderResolution(CallModule:=tFuncName, TargetPathName:=LogPathName _
+                sw2.Write("   ExePathName  " + FuncFolderResolution(CallModule:=tFuncName, TargetPathName:=ExePathName _
                                               , HeadTitle:="", HeadSpace:=18, TabSpace:=2) + vbNewLine)
-                sw2.Write("   ExeFileName  " + LogName + vbNewLine)
+                sw2.Write("   ExeFileName  " + ExeFileName + vbNewLine)
                 sw2.Write("ProgramVersion  " + ProgramVersion & vbNewLine)
                 sw2.Write("  ComputerName  " + ComputerName + vbNewLine)
                 sw2.Write("      UserName  " + UserName + vbNewLine)

@@ -7,16 +7,16 @@ Module ModuleLogOut
     Public Sub LogOut(ByVal CallModule As String, ByVal LogData As String)
         If Not LogOutFlag Then Exit Sub
 
-        Dim Current_Directory As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+        Dim LogOutPathName As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         Dim WriteFileName As String = ProgramTitle & "_LogOut.txt"
         ' Only the first logged line of a run deletes the old file, so each run starts a fresh
         ' log. Lines logged before /LogOut is parsed are dropped.
-        If LogFileDeleteFlag = False And System.IO.File.Exists($"{Current_Directory}\{WriteFileName}") Then
-            System.IO.File.Delete($"{Current_Directory}\{WriteFileName}")
+        If LogFileDeleteFlag = False And System.IO.File.Exists($"{LogOutPathName}\{WriteFileName}") Then
+            System.IO.File.Delete($"{LogOutPathName}\{WriteFileName}")
         End If
         LogFileDeleteFlag = True
         Dim LogFileStreamWriter As StreamWriter =
-            New StreamWriter($"{Current_Directory}\{WriteFileName}", True, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            New StreamWriter($"{LogOutPathName}\{WriteFileName}", True, System.Text.Encoding.GetEncoding("Shift_JIS"))
         LogFileStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " _
             & System.DateTime.Now.ToString("HH:mm:ss.fff") & "  " & LogData & vbCrLf)
         LogFileStreamWriter.Close()
