@@ -14,6 +14,16 @@ Public Class AsWindowsExitTests
         AsWindowsExit.My.Settings.AutoUpdate = False
     End Sub
 
+    ' A kill or forbidden entry matches every process of its name: the tests start copies of
+    ' sleep and tail under names of their own, and leave alone those that others started.
+    Const SleepCopy As String = "AsTestsSleep", TailCopy As String = "AsTestsTail"
+
+    ''' <summary>Starts a copy of the program, named Name, from the test's Folder.</summary>
+    Function StartCopy(Program As String, Name As String, Arguments As String) As Process
+        File.Copy("/bin/" & Program, Path.Combine(Folder, Name))
+        Return Process.Start(Path.Combine(Folder, Name), Arguments)
+    End Function
+
     ReadOnly Property Main As FormMain
         Get
             Return AsWindowsExit.My.Forms.FormMain
@@ -59,13 +69,13 @@ Public Class AsWindowsExitTests
             .RunName0 = "Present" : .RunPath0 = "%AS_TEST_FOLDER%" : .RunFile0 = "run.sh" : .RunFlag0 = True : .CheckPath0 = "%AS_TEST_FOLDER%"
             .RunName1 = "No run file" : .RunPath1 = Folder : .RunFile1 = "missing.sh" : .RunFlag1 = True
             .RunName2 = "No check path" : .RunPath2 = Folder : .RunFile2 = "run.sh" : .RunFlag2 = True : .CheckPath2 = Folder & "\missing"
-            .ProcessKillName0 = "sleep Invalid" : .ProcessKillFlag0 = True
+            .ProcessKillName0 = SleepCopy & " Invalid" : .ProcessKillFlag0 = True
             .ProcessKillName1 = "AsNoSuchProcess Invalid" : .ProcessKillFlag1 = True
             .AutoUpdate = True : .UpdateInterval = 200
         End With
-        Using Sleeper As Process = Process.Start("sleep", "60")
+        Using Sleeper As Process = StartCopy("sleep", SleepCopy, "60")
             Main.Show()
-            Assert.Equal("sleep", Main.CheckBoxProcessKill0.Text)
+            Assert.Equal(SleepCopy, Main.CheckBoxProcessKill0.Text)
             Assert.Equal(Color.Red, Main.CheckBoxProcessKill0.BackColor)
             Assert.False(Main.ButtonOK.Enabled)
             Assert.True(Main.TimerUpdate.Enabled)
@@ -95,9 +105,9 @@ Public Class AsWindowsExitTests
     Sub EntryBoxesKeepTheirFlags()
         With AsWindowsExit.My.Settings
             .RunName0 = "Entry" : .RunPath0 = Folder : .RunFile0 = "run.sh"
-            .ProcessKillName0 = "sleep Invalid"
+            .ProcessKillName0 = SleepCopy & " Invalid"
         End With
-        Using Sleeper As Process = Process.Start("sleep", "60")
+        Using Sleeper As Process = StartCopy("sleep", SleepCopy, "60")
             Main.Show()
             Assert.True(Main.ButtonOK.Enabled)
             Raise(Main.CheckBoxName0, "OnClick", EventArgs.Empty)
@@ -115,10 +125,10 @@ Public Class AsWindowsExitTests
         ModuleInitialize.TestModeFlag = True
         With AsWindowsExit.My.Settings
             .LastMode = "ReBoot"
-            .ProcessKillName1 = "sleep" : .ProcessKillFlag1 = True
+            .ProcessKillName1 = SleepCopy : .ProcessKillFlag1 = True
             .RunName0 = "Quoted" : .RunPath0 = Folder : .RunFile0 = "run.sh" : .RunParameter0 = """a b""" : .RunFlag0 = True
         End With
-        Using Sleeper As Process = Process.Start("sleep", "60")
+        Using Sleeper As Process = StartCopy("sleep", SleepCopy, "60")
             Main.Show()
             Gui.Answer()
             Main.ButtonOK.PerformClick()
@@ -145,10 +155,10 @@ Public Class AsWindowsExitTests
         ModuleInitialize.TestModeFlag = True
         With AsWindowsExit.My.Settings
             .LastMode = "ReBoot"
-            .ProcessKillName0 = "sleep" : .ProcessKillFlag0 = True
-            .ProcessKillName1 = "tail" : .ProcessKillFlag1 = True
+            .ProcessKillName0 = SleepCopy : .ProcessKillFlag0 = True
+            .ProcessKillName1 = TailCopy : .ProcessKillFlag1 = True
         End With
-        Using Sleeper As Process = Process.Start("sleep", "60"), Tail As Process = Process.Start("tail", "-f /dev/null")
+        Using Sleeper As Process = StartCopy("sleep", SleepCopy, "60"), Tail As Process = StartCopy("tail", TailCopy, "-f /dev/null")
             Main.Show()
             Gui.Answer()
             ' Update is clicked while the first kill lets events through, Abort once the countdown runs.
@@ -222,9 +232,10 @@ Public Class AsWindowsExitTests
 
     <Fact>
     Sub InportDetectsTypesAndLogsWhatItCannotSet()
+        ' The screen is opened first: only the start (Initialize) sets the folder it reads from.
+        Dim Setting As FormSetting = OpenSetting()
         File.WriteAllLines(ModuleInitialize.ExecutePathName & "\" & ModuleInitialize.ExecuteBaseName & ".Setting.Inport.csv",
             {"RunName0,Imported, with comma", "RunFlag0,true", "UpdateInterval,1500", "RunPath0,1234", "NoSuchSetting,abc", "FormMain_Left,"}, Text.Encoding.GetEncoding("Shift_JIS"))
-        Dim Setting As FormSetting = OpenSetting()
         Gui.Answer(DialogResult.Yes, DialogResult.No)
         Setting.ButtonInport.PerformClick()
         Assert.Equal(5, Gui.Boxes.Count)
